@@ -39,8 +39,8 @@ Public Class clsCrypto
     End Function
 
     ''' <summary>
-    ''' Decrypts Content in place. Text that is not cipher text made with this Key gives False
-    ''' and leaves Content as it was.
+    ''' Decrypts Content in place. Text that is not Base64 cipher text, or is too short to hold
+    ''' the IV and a block, gives False and leaves Content as it was.
     ''' </summary>
     Public Function DecryptString() As Boolean
         Try
