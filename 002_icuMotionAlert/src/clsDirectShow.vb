@@ -349,7 +349,8 @@ Public Class clsDirectShow
     End Function
 
     ''' <summary>
-    ''' Only bMessageBox has any effect; the other flags do nothing.
+    ''' Each flag asks for one report: a message box, the Status event or the application log.
+    ''' The event and the log get the line "section: message".
     ''' </summary>
     Private Sub LogIt(ByVal sLogStr As String,
                   ByVal sSection As String,
@@ -361,9 +362,11 @@ Public Class clsDirectShow
             MessageBox.Show(sLogStr, sSection)
         End If
         If bRaiseEvent Then
+            RaiseEvent Status(sSection & ": " & sLogStr)
         End If
 
         If bLogFile Then
+            My.Application.Log.WriteEntry(sSection & ": " & sLogStr)
         End If
 
     End Sub
