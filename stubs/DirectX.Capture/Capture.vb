@@ -15,7 +15,7 @@ Public Class Capture
     Public Property FrameSize As Size = New Size(320, 240)
     Public Property FrameRate As Double = 15
     Public Property Filename As String = String.Empty
-    Public ReadOnly Property PropertyPages As New PropertyPageCollection(
+    Public ReadOnly Property PropertyPages As New ReadOnlyCollection(Of PropertyPage)(
         {New PropertyPage("Video Capture Device"), New PropertyPage("Video Capture Pin")})
 
     Public Event FrameCaptureComplete(ByVal Frame As PictureBox)
@@ -78,13 +78,5 @@ Public Class PropertyPage
             dialog.AcceptButton = ok
             dialog.ShowDialog(owner)
         End Using
-    End Sub
-End Class
-
-Public Class PropertyPageCollection
-    Inherits ReadOnlyCollection(Of PropertyPage)
-
-    Friend Sub New(ByVal list As IList(Of PropertyPage))
-        MyBase.New(list)
     End Sub
 End Class

@@ -15,18 +15,10 @@ Public Class Filter
     End Sub
 End Class
 
-Public Class FilterCollection
-    Inherits ReadOnlyCollection(Of Filter)
-
-    Friend Sub New(ByVal list As IList(Of Filter))
-        MyBase.New(list)
-    End Sub
-End Class
-
 Public Class Filters
-    Public ReadOnly VideoInputDevices As FilterCollection = New FilterCollection(FindCameras())
-    Public ReadOnly AudioInputDevices As FilterCollection = New FilterCollection({New Filter("Microphone")})
-    Public ReadOnly VideoCompressors As FilterCollection = New FilterCollection(
+    Public ReadOnly VideoInputDevices As New ReadOnlyCollection(Of Filter)(FindCameras())
+    Public ReadOnly AudioInputDevices As New ReadOnlyCollection(Of Filter)({New Filter("Microphone")})
+    Public ReadOnly VideoCompressors As New ReadOnlyCollection(Of Filter)(
         {New Filter("MJPEG Compressor"), New Filter("MPEG-4 Compressor"), New Filter("DV Video Encoder")})
 
     Private Shared Function FindCameras() As List(Of Filter)
