@@ -10,7 +10,7 @@ Public MustInherit Class FormTest
     Implements IDisposable
 
     Friend ReadOnly Settings As icuMotionAlert.My.MySettings = icuMotionAlert.My.MySettings.Default
-    Private ReadOnly _cameras As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+    Protected ReadOnly _cameras As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
 
     Protected Sub New()
         Directory.CreateDirectory(Path.Combine(_cameras, "Front Door"))
@@ -19,7 +19,7 @@ Public MustInherit Class FormTest
         Settings.Reset()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         Settings.Reset()
         Directory.Delete(_cameras, True)
     End Sub
