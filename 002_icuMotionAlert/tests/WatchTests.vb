@@ -24,11 +24,11 @@ Public Class WatchTests
         Directory.Delete(_recordings, True)
     End Sub
 
-    Private Sub WriteFrames(ByVal first As Color, ByVal second As Color)
-        For Each frame In {first, second}.Select(Function(c, i) New With {c, i})
+    Private Sub WriteFrames(ByVal ParamArray colors As Color())
+        For i As Integer = 0 To colors.Length - 1
             Using image As New Bitmap(320, 240), g As Graphics = Graphics.FromImage(image)
-                g.Clear(frame.c)
-                image.Save(Path.Combine(_cameras, "Front Door", frame.i & ".png"), ImageFormat.Png)
+                g.Clear(colors(i))
+                image.Save(Path.Combine(_cameras, "Front Door", i & ".png"), ImageFormat.Png)
             End Using
         Next
     End Sub
