@@ -367,6 +367,7 @@ Public Class clsDirectShow
 
         If bLogFile Then
             My.Application.Log.WriteEntry(sSection & ": " & sLogStr)
+            My.Application.Log.DefaultFileLogWriter.Flush()
         End If
 
     End Sub
