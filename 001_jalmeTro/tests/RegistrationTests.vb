@@ -13,7 +13,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub Send_AgainstTheStandIn_IsRefused()
         Dim port As Integer = FreePort()
-        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LicenceServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Path.GetDirectoryName(GetType(RegistrationTests).Assembly.Location), "LicenceServer.exe") & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Try
             server.StandardOutput.ReadLine()   'the stand-in says it listens
             Dim frm As frmRegistration = NewForm("127.0.0.1:" & port)
