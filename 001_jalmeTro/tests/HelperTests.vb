@@ -39,12 +39,18 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub WebRequest_PostReturnsTheReply_AndNothingToPostLeavesResponseEmpty()
+    Public Sub WebRequest_PostReturnsTheReply_OrWhyItFailed_AndNothingToPostLeavesResponseEmpty()
+        Dim req As New clsWebRequest("http://127.0.0.1:" & FreePort() & "/X.VAL", "ping=1")
+        req.Post()    'no server
+        Assert.Equal("", req.Response)
+        Assert.NotEmpty(req.ErrorDesc)
+
         Dim port As Integer = FreePort()
         Dim body As Task(Of String) = ServeOnce(port, "pong")
-        Dim req As New clsWebRequest("http://127.0.0.1:" & port & "/X.VAL", "ping=1")
+        req.URL = "http://127.0.0.1:" & port & "/X.VAL"
         req.Post()
         Assert.Equal("pong", req.Response)
+        Assert.Equal("", req.ErrorDesc)
         Assert.Equal("ping=1", body.Result)
 
         req.DataToPost = Nothing
