@@ -121,11 +121,11 @@ Public Class clsDirectShow
 
     Public Sub StartRecording(ByVal sFileName As String, Optional ByVal bAddCounter As Boolean = False)
         ' Counter is inserted before the extension, so "clip.avi" with Counter 3 becomes
-        ' "clip3.avi". A name with no dot throws outside the Try, to the caller.
+        ' "clip3.avi". A name with no extension gets the counter at its end.
         If bAddCounter Then
             Dim aSplit As String()
-            aSplit = sFileName.Split("."c)
-            sFileName = aSplit(0) & CaptureInformation.Counter & "." & aSplit(1)
+            aSplit = {IO.Path.ChangeExtension(sFileName, Nothing), IO.Path.GetExtension(sFileName)}
+            sFileName = aSplit(0) & CaptureInformation.Counter & aSplit(1)
         End If
         Try
             CaptureInformation.PathVideo = sFileName
@@ -315,6 +315,7 @@ Public Class clsDirectShow
             ' Raised before Frame.Image is read, so a handler can still act on the frame.
             RaiseEvent Streamed(Frame)
             currentFrame = New Bitmap(Frame.Image)
+            If Not _CurrentFrameCaptured Is Nothing Then _CurrentFrameCaptured.Dispose()
             _CurrentFrameCaptured = CType(currentFrame.Clone(), Bitmap)
 
             returnImage = Nothing
@@ -332,7 +333,8 @@ Public Class clsDirectShow
             ' The clone must be taken before currentFrame is disposed below. It becomes the
             ' reference for the next comparison.
             _lFrameCaptured = CType(currentFrame.Clone(), Bitmap)
-            returnImage.Dispose()
+            ' GetMotion gives Nothing after an error or a reentered call.
+            If Not returnImage Is Nothing Then returnImage.Dispose()
             returnImage = Nothing
             currentFrame.Dispose()
             currentFrame = Nothing
@@ -449,7 +451,7 @@ Public Class clsDirectShow
 
                     Dim elapsed As TimeSpan = DateTime.Now - ma.Created
 
-                    If elapsed.Milliseconds < 50 Then
+                    If elapsed.TotalMilliseconds < 50 Then
                         ' Inset 2 px on each side, so a 20x15 block draws a 16x11 rectangle.
                         g.DrawRectangle(motionPen, ma.Left + 2, ma.Top + 2, ma.Width - 4, ma.Height - 4)
                         g.ReleaseHdc(g.GetHdc)
@@ -457,6 +459,8 @@ Public Class clsDirectShow
                         _motionAreas.Remove(ma)
                     End If
                 Next
+                motionPen.Dispose()
+                g.Dispose()
             End If
             Return returnImage
         Catch ex As Exception
@@ -474,7 +478,8 @@ Public Class clsDirectShow
     End Function
 
     ''' <summary>
-    ''' Returns the same Bitmap instance as GetLastImage, not a copy. source is not used.
+    ''' Returns the same Bitmap instance as GetLastImage, not a copy; it is disposed when the next
+    ''' frame arrives. source is not used.
     ''' </summary>
     Public Function GetCurrentFrame(ByVal source As PictureBox) As Bitmap
         Try

@@ -55,7 +55,7 @@ Public Class clsVideoConverter 'Create a class for the Video Converter
     End Property
 
     ''' <summary>
-    ''' Blocks the calling thread until reading ends; Progress handlers run on this same thread,
+    ''' Blocks the calling thread until the tool has exited; Progress handlers run on this same thread,
     ''' before StartConversion returns.
     ''' </summary>
     Public Function StartConversion() As Boolean ' Start the conversion 
@@ -85,13 +85,20 @@ Public Class clsVideoConverter 'Create a class for the Video Converter
             _myProcess.Start() 'Start the process
 
             errorReader = _myProcess.StandardError 'Attach a stream reader to the error stream
+            _myProcess.BeginOutputReadLine() 'Read and drop the standard output, so that a full pipe never blocks the process
             Do ' Now start reading the stream
                 ' ReadLine waits until the tool writes a full line, and returns Nothing once the
                 ' stream ends.
                 tmpLine = errorReader.ReadLine 'Read a line of text
                 ' The message can be Nothing or empty, so handlers must accept both.
                 RaiseEvent Progress(tmpLine) 'Let the calling routine know you have read a line of text (and can report progress)
-            Loop While Not (_myProcess.HasExited And tmpLine = Nothing Or tmpLine = "") 'Stop when the process has exited and no text is left
+            Loop Until tmpLine Is Nothing 'Stop when no text is left: the stream ends when the process closes it
+            _myProcess.WaitForExit() 'Wait until the process has exited, then release the stream reader and the process
+            errorReader.Close()
+            _myProcess.CancelOutputRead() 'So that a next conversion can read the output again
+            StartConversion = (_myProcess.ExitCode = 0) 'Any other exit code tells of a failed or stopped conversion
+            _myProcess.Close()
+            If Not StartConversion Then Return False
 
             RaiseEvent Progress("Completed!") 'Let the calling routine know the process is complete
             Return True 'Return from the function with success

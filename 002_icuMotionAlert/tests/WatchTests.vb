@@ -113,13 +113,31 @@ Public Class WatchTests
     <Fact>
     Public Sub StartRecording_WithCounter_PutsTheCounterBeforeTheExtension()
         WriteFrames(Color.Black, Color.White)
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(_recordings, "Front.Door")).FullName   'a dot in the folder's name too
         Dim cam As New clsDirectShow With {.Camera = 0, .FramesPerSecond = "15 fps", .ImageSize = "320x240"}
         cam.StartFeed(_main.picVideo)
-        cam.StartRecording(Path.Combine(_recordings, "clip.avi"), True)
+        cam.StartRecording(Path.Combine(folder, "clip.avi"), True)
         PumpUntil(Function() False, 1)
         cam.StopRecording()
         cam.StopFeed()
 
-        Assert.Equal({Path.Combine(_recordings, "clip1.avi")}, Directory.GetFiles(_recordings))
+        Assert.Equal({Path.Combine(folder, "clip1.avi")}, Directory.GetFiles(folder))
+    End Sub
+
+    <Fact>
+    Public Sub AFrameThatCannotBeCompared_DoesNotStopTheFeed()
+        WriteFrames(Color.Black, Color.White)
+        Dim cam As New clsDirectShow With {.Camera = 0, .FramesPerSecond = "15 fps", .ImageSize = "320x240"}
+        Dim frames As Integer = 0
+        AddHandler cam.Streamed, Sub(ByRef frame As PictureBox) frames += 1
+        cam.StartFeed(_main.picVideo)
+        PumpUntil(Function() frames > 1)
+        cam.ImageSize = "640x480"
+        cam.PrepareCam(Path.Combine(_recordings, "clip.avi"))    'the next frame is larger than the last one
+        Dim prepared As Integer = frames
+        PumpUntil(Function() frames > prepared + 2)
+        cam.StopFeed()
+
+        Assert.InRange(frames, prepared + 3, Integer.MaxValue)
     End Sub
 End Class
