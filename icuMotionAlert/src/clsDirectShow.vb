@@ -104,14 +104,12 @@ Public Class clsDirectShow
     End Sub
 
     Public Sub StopFeed()
-        Dim e As PictureBox = Nothing
-
         Try
             ' Cleared first so a GetMotion call already under way returns without comparing.
             _isRunning = False
             _frameTimer.Stop()
             CaptureInformation.CaptureInfo.Stop()
-            CaptureInformation.CaptureInfo.PreviewWindow = CType(e, Control)
+            CaptureInformation.CaptureInfo.PreviewWindow = Nothing
             CaptureInformation.CaptureInfo = Nothing
             _isRunning = False
         Catch ex As Exception
