@@ -54,6 +54,24 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub OK_KeepsTheCameraDefaultsThatItDoesNotOwn()
+        ' A new user: no settings saved yet.
+        For Each folder As String In IO.Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData),
+                                                                 AppDomain.CurrentDomain.FriendlyName & "_*", IO.SearchOption.AllDirectories)
+            IO.File.Delete(IO.Path.Combine(folder, "user.config"))
+        Next
+        Settings.Reload()
+
+        Using frm As frmOptions = ShowOptions()
+            frm.btnOK.PerformClick()
+        End Using
+
+        Settings.Reload()
+        Assert.Equal({"15 fps", "320x240", "Without Compression"},
+                     {Settings.FramesPerSecond, Settings.ImageSize, Settings.Compression})
+    End Sub
+
+    <Fact>
     Public Sub EmptySmtpPort_LoadsAs25()
         Settings.SMTPPort = ""
         Using frm As frmOptions = ShowOptions()

@@ -6,6 +6,17 @@ Namespace My
 
         Public Shared ReadOnly Property [Default] As MySettings = CType(Synchronized(New MySettings), MySettings)
 
+        ''' <summary>
+        ''' Saves each loaded setting with its value, those of the other dialog too: under Mono, a
+        ''' String setting still at its default and not assigned in this run is otherwise saved empty.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("False")>
         Public Property UseCameraSoftware() As Boolean
